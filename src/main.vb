@@ -40,17 +40,17 @@ Public Class main
                 lblcheck.Text = "Icon Cache could not be located"
                 btnrebuild.Enabled = False
 
-                If chkxp.Checked = True Then
-                    If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = True Then
-                        lblcheck.Text = "Icon Cache located"
-                        btnrebuild.Enabled = True
-                        lblfolder.Text = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) + "\IconCache.db"
-                    ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
-                        lblcheck.Text = "Icon Cache could not be located"
-                        btnrebuild.Enabled = False
-                    End If
-                End If
-           
+            End If
+        End If
+
+        If chkxp.Checked = True Then
+            If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = True Then
+                lblcheck.Text = "Icon Cache located"
+                btnrebuild.Enabled = True
+                lblfolder.Text = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) + "\IconCache.db"
+            ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
+                lblcheck.Text = "Icon Cache could not be located"
+                btnrebuild.Enabled = False
             End If
         End If
 
@@ -107,17 +107,17 @@ Public Class main
             ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
                 lblcheck.Text = "Computer must Restart to apply change"
                 MsgBox("Computer must Restart to apply change")
-                If chkxp.Checked = True Then
-                    If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = True Then
-                        lblcheck.Text = "Icon Cache Rebuilt"
-                        MsgBox("Icon Cache Rebuilt")
-                        lblfolder.Text = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) + "\IconCache.db"
-                    ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
-                        lblcheck.Text = "Computer must Restart to apply change"
-                        MsgBox("Computer must Restart to apply change")
-                    End If
-                End If
-            
+            End If
+        End If
+
+        If chkxp.Checked = True Then
+            If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = True Then
+                lblcheck.Text = "Icon Cache Rebuilt"
+                MsgBox("Icon Cache Rebuilt")
+                lblfolder.Text = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) + "\IconCache.db"
+            ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
+                lblcheck.Text = "Computer must Restart to apply change"
+                MsgBox("Computer must Restart to apply change")
             End If
         End If
 

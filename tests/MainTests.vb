@@ -60,15 +60,19 @@ Public Class MainTests
         Assert.True(openAfterOtherCaption)
     End Sub
 
-    <Fact>
-    Public Sub RebuildReplacesTheCacheAndOffersRestart()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub LoadFindsTheCacheAndRebuildReplacesItOnVista7OrXp(xp As Boolean)
         Dim cache As String = OldCache()
         Using form As New main, timer As New Timer With {.Interval = 200}
+            ' The box that main_Load checks on Windows 7 or on XP. The OS name on Mono matches
+            ' neither, so main_Load keeps this box and looks for the cache by it.
+            form.chkvista7.Checked = Not xp
+            form.chkxp.Checked = xp
             form.Show()
-            ' The state that main_Load gives on Windows 7 with a cache present.
-            form.chkvista7.Checked = True
-            form.lblfolder.Text = cache
-            form.btnrebuild.Enabled = True
+            Assert.Equal(cache, form.lblfolder.Text)
+            Assert.True(form.btnrebuild.Enabled)
             ' Closes each message box as it appears.
             AddHandler timer.Tick, Sub()
                                        For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
