@@ -82,13 +82,14 @@ Public Class main
         End Try
 
         ' Explorer must be fully gone before it is started again, otherwise the new shell may find
-        ' and reuse the old cache. DoEvents keeps this form responsive while it waits.
+        ' and reuse the old cache. DoEvents keeps this form responsive while it waits. A process that
+        ' TerminateProcess failed to end is not waited for.
         For Each _process As Process In Process.GetProcessesByName("EXPLORER")
-            TerminateProcess(_process.Handle, 1)
-
-            While Not _process.HasExited
-                Application.DoEvents()
-            End While
+            If TerminateProcess(_process.Handle, 1) <> 0 Then
+                While Not _process.HasExited
+                    Application.DoEvents()
+                End While
+            End If
         Next
 
         ' restart the explorer.exe process
