@@ -10,8 +10,8 @@ Public Class main
     ''' </summary>
     Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.Height = "280"
-        Me.Width = "300"
+        Me.Height = 280
+        Me.Width = 300
 
 
         ' The Windows version is found by a lower-case substring match on the OS name. If no known
