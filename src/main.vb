@@ -34,7 +34,7 @@ Public Class main
             If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = True Then
                 lblcheck.Text = "Icon Cache located"
                 btnrebuild.Enabled = True
-                lblfolder.Text = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) + "\IconCache.db"
+                lblfolder.Text = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db"
 
             ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
                 lblcheck.Text = "Icon Cache could not be located"
@@ -47,7 +47,7 @@ Public Class main
             If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = True Then
                 lblcheck.Text = "Icon Cache located"
                 btnrebuild.Enabled = True
-                lblfolder.Text = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) + "\IconCache.db"
+                lblfolder.Text = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db"
             ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
                 lblcheck.Text = "Icon Cache could not be located"
                 btnrebuild.Enabled = False
@@ -103,7 +103,7 @@ Public Class main
             If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = True Then
                 lblcheck.Text = "Icon Cache Rebuilt"
                 MsgBox("Icon Cache Rebuilt")
-                lblfolder.Text = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) + "\IconCache.db"
+                lblfolder.Text = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db"
 
             ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
                 lblcheck.Text = "Computer must Restart to apply change"
@@ -115,7 +115,7 @@ Public Class main
             If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = True Then
                 lblcheck.Text = "Icon Cache Rebuilt"
                 MsgBox("Icon Cache Rebuilt")
-                lblfolder.Text = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) + "\IconCache.db"
+                lblfolder.Text = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db"
             ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\IconCache.db") = False Then
                 lblcheck.Text = "Computer must Restart to apply change"
                 MsgBox("Computer must Restart to apply change")
@@ -131,9 +131,9 @@ Public Class main
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
         ' Only the captions "Close" and "Restart PC" do anything; any other text makes the click a
         ' no-op.
-        If btnclose.Text = ("Close") Then
+        If btnclose.Text = "Close" Then
             Application.Exit()
-        ElseIf btnclose.Text = ("Restart PC") Then
+        ElseIf btnclose.Text = "Restart PC" Then
             System.Diagnostics.Process.Start("ShutDown", "/r")
         End If
 
